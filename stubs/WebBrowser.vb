@@ -85,8 +85,8 @@ Public Class Engine
             Raise("CreateNewWindow", New CreateNewWindowEventArgs(False))
             Return
         End If
-        If Not Uri.IsWellFormedUriString(address, UriKind.Absolute) Then address = "http://" & address
-        If Not Uri.IsWellFormedUriString(address, UriKind.Absolute) Then Return
+        If Not Uri.TryCreate(address, UriKind.Absolute, Nothing) Then address = "http://" & address
+        If Not Uri.TryCreate(address, UriKind.Absolute, Nothing) Then Return
         History.RemoveRange(Current + 1, History.Count - Current - 1)
         History.Add(address)
         Current = History.Count - 1
