@@ -75,11 +75,12 @@ Public Class Engine
         Handlers.TryGetValue(name, Handler)
     End Function
 
-    Private Function Raise(name As String, e As EventArgs) As Object
-        Return Handler(name)?.DynamicInvoke(GetTransparentProxy(), e)
-    End Function
+    Private Sub Raise(name As String, e As EventArgs)
+        Handler(name)?.DynamicInvoke(GetTransparentProxy(), e)
+    End Sub
 
-    ' A page's script that opens a window asks the host for one; the host's answer is whether it cancelled.
+    ' A page's script that opens a window asks the host for one. The host answers whether it cancelled;
+    ' this engine has no window of its own to open either way.
     Private Sub Go(address As String)
         If address.StartsWith("javascript:window.open") Then
             Raise("CreateNewWindow", New CreateNewWindowEventArgs(False))
