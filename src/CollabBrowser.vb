@@ -35,12 +35,12 @@ Public Class CollabBrowser
         ' Cancelling stops Internet Explorer opening its own window. The new form loads its
         ' designer start page, since these event arguments carry no target address.
         e.Cancel = True
-        Dim LCVForm As New CollabBrowser()
-        LCVForm.Show()
+        Dim newBrowser As New CollabBrowser()
+        newBrowser.Show()
     End Sub
 
     Private Sub NewWindowButton_Click(sender As Object, e As EventArgs) Handles NewWindowButton.Click
-        Dim LCVForm As New CollabBrowser()
-        LCVForm.Show()
+        Dim newBrowser As New CollabBrowser()
+        newBrowser.Show()
     End Sub
 End Class
